@@ -2,12 +2,61 @@ Partial Public Class Principale
     Inherits System.Windows.Forms.Form
 #Region "Varibili e dichiarazioni"
 #End Region
+#Region "Avvio"
+    ''' <summary>
+    ''' Picks the database, makes Dati0001 when missing, reads the PC's serial and the licence, and
+    ''' enables Gestione and Opzioni only for a licence (-2) or while the demo runs.
+    ''' </summary>
+    Private Sub Principale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        controlloCLIENT()
+        TabDati0001()
+        Dim VolumeSerialNumber As Integer
+        GetVolumeInformation("C:\", Space$(255), 255, VolumeSerialNumber, 0, 0, Space$(255), 255)
+        SERIALC.Text = VolumeSerialNumber.ToString
+        TextBox2.Text = numcell
+        TextBox3.Text = numtel
+        If objConnection.State = ConnectionState.Closed Then
+            objConnection.Open()
+        End If
+        Dim objCommand As New OleDb.OleDbCommand("SELECT Licenza,DataInstall FROM DatiSoftware WHERE ID=0", objConnection)
+        Dim objDataReader As OleDb.OleDbDataReader = objCommand.ExecuteReader()
+        objDataReader.Read()
+        NDEMO = objDataReader.Item(0).ToString
+        Dim DataInstall As Date = objDataReader.Item(1)
+        objDataReader.Close()
+        If NDEMO = "-2" Or Date.Today.Subtract(DataInstall).Days < DurataDEMO Then
+            ClientiToolStripMenuItem.Enabled = True
+            DatiInterniToolStripMenuItem.Enabled = True
+        End If
+        ToolStripMenuItem54.Enabled = True
+        If objConnection.State = ConnectionState.Open Then
+            objConnection.Close()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Tells whether the database in TextBox5 opens and is read: on a problem ReFunControlli
+    ''' becomes 1. Callers reset it to 0.
+    ''' </summary>
+    Private Function controlli() As Integer
+        Try
+            Dim objConnectionCon As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + TextBox5.Text + ";Persist Security Info=False")
+            objConnectionCon.Open()
+            Dim objCommand As New OleDb.OleDbCommand("SELECT count(*) FROM DatiSoftware", objConnectionCon)
+            objCommand.ExecuteScalar()
+            objConnectionCon.Close()
+        Catch ex As Exception
+            ReFunControlli = 1
+        End Try
+        Return ReFunControlli
+    End Function
+#End Region
 #Region "Calendario"
     ''' <summary>
     ''' The child window is shown only when controlli() returns 0. Any other value shows the
     ''' database error instead.
     ''' </summary>
-    Private Sub CalendarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CalendarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalendarioToolStripMenuItem.Click
         If controlli() = 0 Then
             Calendario.MdiParent = Me
             Calendario.Show()
@@ -19,7 +68,7 @@ Partial Public Class Principale
     End Sub
 #End Region
 #Region "Materiali"
-    Private Sub MaterialiToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MaterialiToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaterialiToolStripMenuItem1.Click
         If controlli() = 0 Then
             GestZone.MdiParent = Me
             GestZone.Show()
@@ -30,7 +79,7 @@ Partial Public Class Principale
     End Sub
 #End Region
 #Region "Prodotti"
-    Private Sub ProdottiToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProdottiToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProdottiToolStripMenuItem1.Click
         If controlli() = 0 Then
             TipoEsercizio.MdiParent = Me
             TipoEsercizio.Show()

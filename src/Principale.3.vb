@@ -12,13 +12,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Principale
     Inherits System.Windows.Forms.Form
 
-    <DllImport("kernel32.dll")> _
-Friend Shared Function GetVolumeInformation(ByVal lpRootPathName As String, _
-  ByVal lpVolumeNameBuffer As String, ByVal nVolumeNameSize As Integer, _
- ByRef lpVolumeSerialNumber As Integer, _
-  ByRef lpMaximumComponentLength As Integer, ByRef lpFileSystemFlags As Integer, _
-  ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Integer) As Boolean
-    End Function
 
     Private Sub Supervisor()
         ConnessioneInternet()
@@ -330,7 +323,7 @@ Friend Shared Function GetVolumeInformation(ByVal lpRootPathName As String, _
 
     End Sub
 
-    Private Sub ScadenzarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ScadenzarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScadenzarioToolStripMenuItem.Click
         Dim ControlloAck As Object
         ControlloAck = controlli()
         If ControlloAck = 0 Then

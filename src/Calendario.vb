@@ -1,0 +1,16 @@
+''' <summary>
+''' Gestione › Calendario: a month calendar, opened as an MDI child of Principale.
+''' </summary>
+Public Class Calendario
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MonthCalendar1 As New System.Windows.Forms.MonthCalendar
+
+    Public Sub New()
+        Me.MonthCalendar1.Location = New System.Drawing.Point(9, 9)
+        Me.Controls.Add(Me.MonthCalendar1)
+        Me.ClientSize = New System.Drawing.Size(Me.MonthCalendar1.Width + 18, Me.MonthCalendar1.Height + 18)
+        Me.Name = "Calendario"
+        Me.Text = "Calendario"
+    End Sub
+End Class
