@@ -1,0 +1,103 @@
+Imports Mono.Data.Sqlite
+
+<Assembly: Apartment(Threading.ApartmentState.STA)>
+
+''' <summary>
+''' What the tests share: a fresh demo Database.mdb beside the program, the program's start as
+''' My.Application makes it, and an answerer that answers dialogs as a user would.
+''' </summary>
+Public Module Prova
+    Public ReadOnly Cartella As String = Application.StartupPath
+    Public ReadOnly Database As String = IO.Path.Combine(Cartella, "Database.mdb")
+    ''' <summary>The text of every dialog answered since the last Rispondi.</summary>
+    Public ReadOnly Messaggi As New List(Of String)
+    Private ReadOnly Risposte As New Queue(Of String)
+    Private WithEvents Orologio As New Timer With {.Interval = 100}
+
+    ''' <summary>A fresh demo database made from the schema, then the given SQL run on it.</summary>
+    Public Sub NuovoDatabase(ParamArray sql() As String)
+        IO.File.Delete(Database)
+        Using c As New SqliteConnection("Data Source=" & Database)
+            c.Open()
+            For Each s In {IO.File.ReadAllText(IO.Path.Combine(Cartella, "Database.sql"))}.Concat(sql)
+                Call New SqliteCommand(s, c).ExecuteNonQuery()
+            Next
+        End Using
+    End Sub
+
+    Public Function Valore(sql As String) As Object
+        Using c As New SqliteConnection("Data Source=" & Database)
+            c.Open()
+            Return New SqliteCommand(sql, c).ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>The date as the program writes it into the database.</summary>
+    Public Function Giorno(giorniFa As Integer) As String
+        Return CStr(Date.Today.AddDays(-giorniFa))
+    End Function
+
+    ''' <summary>Starts the program on its main form's default instance, as My.Application does.</summary>
+    Public Function Avvia() As Global.Principale.Principale
+        Dim f = Global.Principale.My.MyProject.Forms.Principale
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Public Sub ChiudiTutto()
+        Orologio.Stop()
+        Risposte.Clear()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next dialogs in turn. Each answer is the button to press, after a colon what to
+    ''' type first ("OK:secret", "Open:/tmp/Database.mdb"); with no answers left, OK.
+    ''' </summary>
+    Public Sub Rispondi(ParamArray risposte() As String)
+        Messaggi.Clear()
+        For Each r In risposte
+            Prova.Risposte.Enqueue(r)
+        Next
+        Orologio.Start()
+    End Sub
+
+    Private Sub Orologio_Tick(sender As Object, e As EventArgs) Handles Orologio.Tick
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+            Messaggi.Add(Testo(f))
+            Dim r = If(Risposte.Count > 0, Risposte.Dequeue(), "OK").Split({":"c}, 2)
+            Dim tutti = Controlli(f).ToList()
+            If r.Length > 1 Then
+                For Each c In tutti.Where(Function(x) TypeOf x Is TextBox OrElse TypeOf x Is ComboBox)
+                    c.Text = r(1)
+                Next
+            End If
+            Dim b = tutti.OfType(Of Button)().FirstOrDefault(Function(x) String.Equals(x.Text.Replace("&", ""), r(0), StringComparison.OrdinalIgnoreCase))
+            If b IsNot Nothing Then
+                b.PerformClick()
+            Else
+                f.DialogResult = CType([Enum].Parse(GetType(DialogResult), r(0)), DialogResult)
+            End If
+        Next
+    End Sub
+
+    Private Iterator Function Controlli(c As Control) As IEnumerable(Of Control)
+        For Each figlio As Control In c.Controls
+            Yield figlio
+            For Each nipote In Controlli(figlio)
+                Yield nipote
+            Next
+        Next
+    End Function
+
+    ''' <summary>The dialog's title, its private strings (a message box keeps its message there) and its boxes.</summary>
+    Private Function Testo(f As Form) As String
+        Dim campi = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return f.Text & " " & String.Join(" ", campi.Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))) &
+            " " & String.Join(" ", Controlli(f).Select(Function(x) x.Text))
+    End Function
+End Module
