@@ -561,7 +561,7 @@ Partial Public Class Principale
     ''' Both update searches run before the version check. A non-zero StoAggiornando skips
     ''' ControlloNumeroV for this start and is reset, so the next start checks again.
     ''' </summary>
-    Private Sub Principale_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Principale_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         CercaAGGxAGG()
         CercaAGG()
         ' ControlloOnLine and Supervisor always run, whichever branch is taken.

@@ -9,6 +9,8 @@ Imports Mono.Data.Sqlite
 Public Module Prova
     Public ReadOnly Cartella As String = Application.StartupPath
     Public ReadOnly Database As String = IO.Path.Combine(Cartella, "Database.mdb")
+    Public ReadOnly Radice As String = IO.Path.GetFullPath(IO.Path.Combine(Cartella, "../../../.."))
+    Public ReadOnly Aggiornamenti As String = IO.Path.Combine(Radice, "stubs/update-server/public/Software")
     ''' <summary>The text of every dialog answered since the last Rispondi.</summary>
     Public ReadOnly Messaggi As New List(Of String)
     Private ReadOnly Risposte As New Queue(Of String)
@@ -32,6 +34,27 @@ Public Module Prova
         End Using
     End Function
 
+    ''' <summary>One value from the vendor's server (the stand-in that stubs/start set going).</summary>
+    Public Function Fornitore(sql As String) As Object
+        Using c As New MySql.Data.MySqlClient.MySqlConnection("Server=127.0.0.1;Database=YOUR_DATABASE;User=YOUR_USER;Password=YOUR_PASSWORD")
+            c.Open()
+            Return New MySql.Data.MySqlClient.MySqlCommand(sql, c).ExecuteScalar()
+        End Using
+    End Function
+
+    Public Sub Comando(riga As String)
+        Process.Start("bash", "-c """ & riga & """").WaitForExit()
+    End Sub
+
+    ''' <summary>Waits, with the program's events flowing, until the condition holds or 15 seconds pass.</summary>
+    Public Sub Attendi(condizione As Func(Of Boolean))
+        Dim limite = Now.AddSeconds(15)
+        While Not condizione() AndAlso Now < limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+    End Sub
+
     ''' <summary>The date as the program writes it into the database.</summary>
     Public Function Giorno(giorniFa As Integer) As String
         Return CStr(Date.Today.AddDays(-giorniFa))
@@ -41,7 +64,9 @@ Public Module Prova
     Public Function Avvia() As Global.Principale.Principale
         Dim f = Global.Principale.My.MyProject.Forms.Principale
         f.Show()
-        Application.DoEvents()
+        For i = 1 To 3
+            Application.DoEvents()
+        Next
         Return f
     End Function
 
