@@ -29,6 +29,18 @@ Partial Public Class Principale
             DatiInterniToolStripMenuItem.Enabled = True
         End If
         ToolStripMenuItem54.Enabled = True
+        ' The background saved by Opzioni › Sfondo is shown again.
+        objCommand = New OleDb.OleDbCommand("SELECT CampoA1,CampoA2 FROM Table19 WHERE CODICE='Sfondo'", objConnection)
+        objDataReader = objCommand.ExecuteReader()
+        If objDataReader.Read() Then
+            If objDataReader.Item(0).ToString = "SfondoBase" Then
+                Me.BackgroundImage = ArcImg.PictureBox8.Image
+            ElseIf objDataReader.Item(0).ToString = "SfondoPersonalizzato" Then
+                ArcImg.PictureBox9.Load(IO.Path.Combine(Application.StartupPath, "Sfondo." & objDataReader.Item(1).ToString))
+                Me.BackgroundImage = ArcImg.PictureBox9.Image
+            End If
+        End If
+        objDataReader.Close()
         If objConnection.State = ConnectionState.Open Then
             objConnection.Close()
         End If
@@ -50,6 +62,14 @@ Partial Public Class Principale
         End Try
         Return ReFunControlli
     End Function
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ToolStripMenuItem56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem56.Click
+        About.Show()
+    End Sub
 #End Region
 #Region "Calendario"
     ''' <summary>
@@ -90,7 +110,7 @@ Partial Public Class Principale
     End Sub
 #End Region
 #Region "AssistenzaRemota"
-    Private Sub AssistenzaRemotaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub AssistenzaRemotaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AssistenzaRemotaToolStripMenuItem.Click
         ' The support tool must sit next to the executable. If it is missing, nothing is started
         ' and nothing is logged.
         If System.IO.File.Exists(Application.StartupPath + "/TORVALIOAssistenza.exe") = False Then
@@ -136,7 +156,7 @@ Partial Public Class Principale
     ''' TextBox8 keeps the chosen printer name between calls. When it is empty, the dialog opens on
     ''' the default printer.
     ''' </summary>
-    Private Sub OpsioniDiStampaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpsioniDiStampaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpsioniDiStampaToolStripMenuItem.Click
         PrintDialog1 = New PrintDialog
         If Me.TextBox8.Text <> "" Then
             PrintDialog1.PrinterSettings.PrinterName = Me.TextBox8.Text
@@ -306,7 +326,7 @@ Partial Public Class Principale
     ''' Switches between server and client mode. The decision depends only on whether a NET row
     ''' exists in the database behind objConnection.
     ''' </summary>
-    Private Sub ServerClientToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ServerClientToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ServerClientToolStripMenuItem.Click
         If objConnection.State = ConnectionState.Closed Then
             objConnection.Open()
         End If
@@ -371,7 +391,7 @@ Partial Public Class Principale
                                MsgBoxStyle.Information)
                         ' The new process is started before this form closes, so the mode change
                         ' takes effect in a fresh instance.
-                        System.Diagnostics.Process.Start(Application.StartupPath + "\TORVALIOOttica.exe", "open")
+                        System.Diagnostics.Process.Start(Application.ExecutablePath, "open")
                         Me.Close()
                     Else
                         MsgBox("Operazione annullata!", MsgBoxStyle.Information)
@@ -408,7 +428,7 @@ Partial Public Class Principale
                 MsgBox("Postazione impostata come SERVER." + vbCr + _
                                "Il software sarà riavviato per rendere effettive le modifiche.", _
                                MsgBoxStyle.Information)
-                System.Diagnostics.Process.Start(Application.StartupPath + "\TORVALIOOttica.exe", "open")
+                System.Diagnostics.Process.Start(Application.ExecutablePath, "open")
                 Me.Close()
             Else
                 MsgBox("Nessuna modifica apportata.", MsgBoxStyle.Information)
@@ -422,7 +442,7 @@ Partial Public Class Principale
     End Sub
 #End Region
 #Region "GESTIONE SFONDO"
-    Private Sub PredefinitoToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PredefinitoToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PredefinitoToolStripMenuItem.Click
         If objConnection.State = ConnectionState.Closed Then
             objConnection.Open()
         End If
@@ -474,7 +494,7 @@ Partial Public Class Principale
     ''' Copies the chosen image beside the executable and records its extension in Table19. The
     ''' background is then shown from that copy.
     ''' </summary>
-    Private Sub PersonalizzaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PersonalizzaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PersonalizzaToolStripMenuItem.Click
         Dim percorsoimmagine As New OpenFileDialog
         percorsoimmagine.ShowReadOnly = True
         percorsoimmagine.Title = "Seleziona Sfondo"
@@ -527,7 +547,7 @@ Partial Public Class Principale
             End If
             ' The image is loaded from the copy, so it still loads if the original file is later
             ' moved.
-            ArcImg.PictureBox9.Load(Application.StartupPath + "\Sfondo." & ext)
+            ArcImg.PictureBox9.Load(IO.Path.Combine(Application.StartupPath, "Sfondo." & ext))
             Me.BackgroundImage = ArcImg.PictureBox9.Image
             If objConnection.State = ConnectionState.Open Then
                 objConnection.Close()

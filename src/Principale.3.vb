@@ -364,7 +364,7 @@ Partial Public Class Principale
         Me.TCP00.DownloadFile(ksz, Application.StartupPath & "\TORVALIOAggiornamenti.exe")
     End Sub
 
-    Private Sub AggiornamentoSoftwareToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AggiornamentoSoftwareToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiornamentoSoftwareToolStripMenuItem.Click
 
         Dim szURL As String
         Dim datiApacheTXT() As String

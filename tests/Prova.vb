@@ -97,7 +97,9 @@ Public Module Prova
             Dim r = If(Risposte.Count > 0, Risposte.Dequeue(), "OK").Split({":"c}, 2)
             Dim tutti = Controlli(f).ToList()
             If r.Length > 1 Then
-                For Each c In tutti.Where(Function(x) TypeOf x Is TextBox OrElse TypeOf x Is ComboBox)
+                ' A list to choose from (a printer, a file name) where the dialog has one, else its boxes.
+                Dim Campi = tutti.OfType(Of ComboBox)().Cast(Of Control)().ToList()
+                For Each c In If(Campi.Any(), Campi, tutti.OfType(Of TextBox)())
                     c.Text = r(1)
                 Next
             End If
