@@ -15,7 +15,11 @@ Public Class Map
         Me.Text = "Mappa"
     End Sub
 
+    ''' <summary>The page opened; under Mono no web engine renders it.</summary>
+    Friend Indirizzo As Uri
+
     Private Sub Map_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        WebBrowser1.Navigate(New Uri("https://www.openstreetmap.org/search?query=" & Uri.EscapeDataString(SchedaLicenza.TextBox7.Text & ", " & SchedaLicenza.TextBox8.Text)))
+        Indirizzo = New Uri("https://www.openstreetmap.org/search?query=" & Uri.EscapeDataString(SchedaLicenza.TextBox7.Text & ", " & SchedaLicenza.TextBox8.Text))
+        WebBrowser1.Navigate(Indirizzo)
     End Sub
 End Class

@@ -37,4 +37,12 @@ Public Class Scadenzario
         ' A licence with no valid date goes last.
         ListView1.Items.AddRange(Righe.OrderBy(Function(r) If(IsDate(r.Text), CDate(r.Text), Date.MaxValue)).ToArray)
     End Sub
+
+    Private Sub ListView1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
+        If ListView1.SelectedItems.Count > 0 Then
+            SchedaLicenza.MdiParent = Me.MdiParent
+            SchedaLicenza.Carica(ListView1.SelectedItems(0).Tag)
+            SchedaLicenza.Show()
+        End If
+    End Sub
 End Class

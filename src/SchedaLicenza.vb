@@ -18,7 +18,7 @@ Partial Public Class SchedaLicenza
     Friend WithEvents Button6 As System.Windows.Forms.Button
     Friend WithEvents TextBox55 As System.Windows.Forms.TextBox
 
-    Private Sub PrintDocument4_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument4_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument4.PrintPage
         ' With On Error Resume Next, a failing step such as a missing DatiFatture row or a bad
         ' logo file is skipped, and the rest of the page still prints.
         On Error Resume Next
@@ -155,9 +155,10 @@ Partial Public Class SchedaLicenza
         End If
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' The counters are reset here so that the preview starts again from one page.
         NumPagine = 1
+        NumPagParziale = 1
         NumeroRighe = 1
         PrintPreviewDialog1 = New System.Windows.Forms.PrintPreviewDialog
         PrintPreviewDialog1.Document = PrintDocument4
@@ -170,7 +171,7 @@ Partial Public Class SchedaLicenza
 
 
 
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
 
         Dim Note(3) As String
@@ -232,7 +233,28 @@ Partial Public Class SchedaLicenza
         End If
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    ''' <summary>
+    ''' Shows the licence with this ID from the current database (Principale.TextBox5): the notes
+    ''' come back whole from their four pieces.
+    ''' </summary>
+    Friend Sub Carica(ByVal IDLicenza As Integer)
+        ID = IDLicenza
+        objConnection = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Principale.TextBox5.Text + ";Persist Security Info=False")
+        objConnection.Open()
+        Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT Data,NumeroLicenza,Nome,Cognome,Ditta,Indirizzo,Comune,Tipologia,Protocollo,DataDisattivazione,Note1,Note2,Note3,Note4 FROM Licenze WHERE ID=?", objConnection)
+        cmd.Parameters.AddWithValue("@ID", ID)
+        Dim Reader1 As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader()
+        Reader1.Read()
+        Dim Caselle = {TextBox2, TextBox3, TextBox4, TextBox5, TextBox6, TextBox7, TextBox8, TextBox15, TextBox55, TextBox33}
+        For I As Integer = 0 To Caselle.Length - 1
+            Caselle(I).Text = Reader1(I).ToString
+        Next
+        TextBox31.Text = Reader1(10).ToString & Reader1(11).ToString & Reader1(12).ToString & Reader1(13).ToString
+        Reader1.Close()
+        objConnection.Close()
+    End Sub
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Map.Show()
     End Sub
 
