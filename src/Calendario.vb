@@ -8,6 +8,8 @@ Public Class Calendario
 
     Public Sub New()
         Me.MonthCalendar1.Location = New System.Drawing.Point(9, 9)
+        ' Mono's MonthCalendar draws no day names or dates with the default 8.25-point font; at 8 points it does.
+        Me.MonthCalendar1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8)
         Me.Controls.Add(Me.MonthCalendar1)
         Me.ClientSize = New System.Drawing.Size(Me.MonthCalendar1.Width + 18, Me.MonthCalendar1.Height + 18)
         Me.Name = "Calendario"

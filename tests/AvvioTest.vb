@@ -42,6 +42,13 @@ Public Class AvvioTest
         Dim f = Avvia()
         f.CalendarioToolStripMenuItem.PerformClick()
         Assert.That(f.MdiChildren.Single().Name, [Is].EqualTo("Calendario"))
+        ' The day grid, between the month's title and "Today:", holds dark day numbers.
+        Dim c = Global.Principale.My.MyProject.Forms.Calendario.MonthCalendar1
+        Dim b As New Drawing.Bitmap(c.Width, c.Height)
+        c.DrawToBitmap(b, New Drawing.Rectangle(0, 0, c.Width, c.Height))
+        Dim scuri = Aggregate x In Enumerable.Range(0, c.Width), y In Enumerable.Range(c.Height \ 3, c.Height \ 3)
+                    Where b.GetPixel(x, y).GetBrightness() < 0.3 Into Count()
+        Assert.That(scuri, [Is].GreaterThan(100))
     End Sub
 
     <TestCase("MaterialiToolStripMenuItem1", "Zone")>
