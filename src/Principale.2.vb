@@ -24,6 +24,8 @@ Partial Public Class Principale
         NDEMO = objDataReader.Item(0).ToString
         Dim DataInstall As Date = objDataReader.Item(1)
         objDataReader.Close()
+        objCommand = New OleDb.OleDbCommand("SELECT Numero FROM AggiornamentiV WHERE ID=1", objConnection)
+        NumeroVagg = objCommand.ExecuteScalar()
         If NDEMO = "-2" Or Date.Today.Subtract(DataInstall).Days < DurataDEMO Then
             ClientiToolStripMenuItem.Enabled = True
             DatiInterniToolStripMenuItem.Enabled = True
