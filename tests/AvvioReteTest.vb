@@ -77,7 +77,7 @@ Public Class AvvioReteTest
 
     <Test>
     Public Sub SenzaServerSiAvviaSenzaMessaggi()
-        Comando("service mariadb stop; pkill -f 'http.server 80'")
+        Comando("service mariadb stop; kill $(cat " & Path.Combine(Radice, "stubs/http.pid") & ")")
         Try
             Rispondi()
             Dim f = Avvia()

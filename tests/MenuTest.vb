@@ -12,7 +12,8 @@ Public Class MenuTest
     Public Sub Fine()
         ChiudiTutto()
         File.WriteAllText(Path.Combine(Aggiornamenti, "TORVALIOLicenze/V.txt"), "1000005")
-        Comando("pkill -f 'exe open'")
+        ' The program restarted with "open": the processes this test process started, by their parent id.
+        Comando("exec pkill -P " & Process.GetCurrentProcess().Id)
     End Sub
 
     Private Function Spostato(percorso As String) As String
