@@ -2,11 +2,12 @@
 <TestFixture>
 Public Class AvvioReteTest
     Private ReadOnly V As String = Path.Combine(Aggiornamenti, "TORVALIOLicenze/V.txt")
+    Private ReadOnly Scaricato As String = Path.Combine(Cartella, "TORVALIOAggiornamenti.exe")
 
     <SetUp>
     Public Sub Inizio()
         NuovoDatabase()
-        File.Delete(Path.Combine(Cartella, "TORVALIOAggiornamenti.exe"))
+        File.Delete(Scaricato)
     End Sub
 
     <TearDown>
@@ -20,7 +21,7 @@ Public Class AvvioReteTest
         Dim f = Avvia()
         Dim Serial = f.SERIALC.Text
         Attendi(Function() Not f.BackgroundWorker1.IsBusy)
-        Assert.That(File.Exists(Path.Combine(Cartella, "TORVALIOAggiornamenti.exe")))
+        Assert.That(File.Exists(Scaricato))
         Assert.That(Valore("SELECT Numero FROM AggiornamentiV WHERE ID=1"), [Is].EqualTo(1))
         Assert.That(Valore("SELECT NumeroV FROM TABNumeroV WHERE ID=0"), [Is].EqualTo(1000005))
         Assert.That(Fornitore("SELECT concat(count(*),DEMO,Vers) FROM Utenze WHERE Prodotto='TORVALIO Licenze' AND Numero='" & Serial & "'"), [Is].EqualTo("1DEMO6.0.05"))
@@ -28,10 +29,10 @@ Public Class AvvioReteTest
         Fornitore("DELETE FROM Controllo WHERE Postazione='" & Serial & "'")
         Fornitore("INSERT INTO Controllo (Postazione,Total,Anag,Merc,Ordi,Fatt,Scad,MAcc,iNet) VALUES ('" & Serial & "',1,2,3,4,5,6,7,8)")
         ChiudiTutto()
-        File.Delete(Path.Combine(Cartella, "TORVALIOAggiornamenti.exe"))
+        File.Delete(Scaricato)
         f = Avvia()
         Attendi(Function() Not f.BackgroundWorker1.IsBusy)
-        Assert.That(File.Exists(Path.Combine(Cartella, "TORVALIOAggiornamenti.exe")), [Is].False)
+        Assert.That(File.Exists(Scaricato), [Is].False)
         Assert.That(Fornitore("SELECT count(*) FROM Utenze WHERE Numero='" & Serial & "'"), [Is].EqualTo(1))
         Assert.That({f.TextBTotal, f.TextBAnag, f.TextBMerc, f.TextBOrdi, f.TextBFatt, f.TextBScad, f.TextBMAcc, f.TextBiNet}.Select(Function(t) t.Text), [Is].EqualTo({"1", "2", "3", "4", "5", "6", "7", "8"}))
         Fornitore("DELETE FROM Controllo WHERE Postazione='" & Serial & "'")
@@ -44,7 +45,7 @@ Public Class AvvioReteTest
         Dim Log = Path.Combine(Cartella, "TORVALIOAggiornamenti.log")
         File.Delete(Backup)
         File.Delete(Log)
-        File.Copy(Path.Combine(Aggiornamenti, "TORVALIOAggiornamenti.exe"), Path.Combine(Cartella, "TORVALIOAggiornamenti.exe"))
+        File.Copy(Path.Combine(Aggiornamenti, "TORVALIOAggiornamenti.exe"), Scaricato)
         Rispondi("Yes")
         Dim f = Avvia()
         Attendi(Function() File.Exists(Log))
