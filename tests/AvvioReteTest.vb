@@ -1,9 +1,6 @@
 ''' <summary>The start's network jobs (Principale_Shown), against the stand-ins stubs/start sets going.</summary>
 <TestFixture>
 Public Class AvvioReteTest
-    Private ReadOnly V As String = Path.Combine(Aggiornamenti, "TORVALIOLicenze/V.txt")
-    Private ReadOnly Scaricato As String = Path.Combine(Cartella, "TORVALIOAggiornamenti.exe")
-
     <SetUp>
     Public Sub Inizio()
         NuovoDatabase()
@@ -45,7 +42,7 @@ Public Class AvvioReteTest
         Dim Log = Path.Combine(Cartella, "TORVALIOAggiornamenti.log")
         File.Delete(Backup)
         File.Delete(Log)
-        File.Copy(Path.Combine(Aggiornamenti, "TORVALIOAggiornamenti.exe"), Scaricato)
+        File.Copy(Offerto, Scaricato)
         Rispondi("Yes")
         Dim f = Avvia()
         Attendi(Function() File.Exists(Log))

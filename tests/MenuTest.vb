@@ -11,7 +11,7 @@ Public Class MenuTest
     <TearDown>
     Public Sub Fine()
         ChiudiTutto()
-        File.WriteAllText(Path.Combine(Aggiornamenti, "TORVALIOLicenze/V.txt"), "1000005")
+        File.WriteAllText(V, "1000005")
         ' The program restarted with "open": the processes this test process started, by their parent id.
         Comando("exec pkill -P " & Process.GetCurrentProcess().Id)
     End Sub
@@ -86,7 +86,7 @@ Public Class MenuTest
         Rispondi("OK")
         f.AssistenzaRemotaToolStripMenuItem.PerformClick()
         Assert.That(Messaggi.Single(), Does.Contain("TORVALIOAssistenza.exe"))
-        File.Copy(Path.Combine(Aggiornamenti, "TORVALIOAggiornamenti.exe"), Strumento)
+        File.Copy(Offerto, Strumento)
         f.TextBox6.Text = "Mario"
         f.AssistenzaRemotaToolStripMenuItem.PerformClick()
         Attendi(Function() File.Exists(Log))
@@ -123,12 +123,12 @@ Public Class MenuTest
         Rispondi("OK")
         f.AggiornamentoSoftwareToolStripMenuItem.PerformClick()
         Assert.That(Messaggi.Single(), Does.Contain("Si dispone già dell'ultimo aggiornamento disponibile."))
-        File.WriteAllText(Path.Combine(Aggiornamenti, "TORVALIOLicenze/V.txt"), "1000006")
-        File.Delete(Path.Combine(Cartella, "TORVALIOAggiornamenti.exe"))
+        File.WriteAllText(V, "1000006")
+        File.Delete(Scaricato)
         Rispondi("OK")
         f.AggiornamentoSoftwareToolStripMenuItem.PerformClick()
         Assert.That(Messaggi.Single(), Does.Contain("non è stato installato"))
-        File.Copy(Path.Combine(Aggiornamenti, "TORVALIOAggiornamenti.exe"), Path.Combine(Cartella, "TORVALIOAggiornamenti.exe"))
+        File.Copy(Offerto, Scaricato)
         Dim Log = Path.Combine(Cartella, "TORVALIOAggiornamenti.log")
         File.Delete(Log)
         Dim Backup = Directory.GetFiles(Path.Combine(Cartella, "AutoBackup"), "*-*.mdb").Length

@@ -11,6 +11,11 @@ Public Module Prova
     Public ReadOnly Database As String = IO.Path.Combine(Cartella, "Database.mdb")
     Public ReadOnly Radice As String = IO.Path.GetFullPath(IO.Path.Combine(Cartella, "../../../.."))
     Public ReadOnly Aggiornamenti As String = IO.Path.Combine(Radice, "stubs/update-server/public/Software")
+    ''' <summary>The program's version the update server offers; the tests put back 1000005.</summary>
+    Public ReadOnly V As String = IO.Path.Combine(Aggiornamenti, "TORVALIOLicenze/V.txt")
+    ''' <summary>The updater as the update server offers it, and as the program downloads it.</summary>
+    Public ReadOnly Offerto As String = IO.Path.Combine(Aggiornamenti, "TORVALIOAggiornamenti.exe")
+    Public ReadOnly Scaricato As String = IO.Path.Combine(Cartella, "TORVALIOAggiornamenti.exe")
     ''' <summary>The text of every dialog answered since the last Rispondi.</summary>
     Public ReadOnly Messaggi As New List(Of String)
     Private ReadOnly Risposte As New Queue(Of String)
