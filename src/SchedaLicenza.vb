@@ -43,6 +43,7 @@ Partial Public Class SchedaLicenza
         Dim N, PosizioneY As Integer
         Dim Contatore As String
         Dim Stringa As String
+        Dim Oggetto As String
         I = 0
         N = 0
         Posizione2Y = 140
@@ -63,7 +64,9 @@ Partial Public Class SchedaLicenza
         Dim Percorsologo As String = Reader1(10)
         If System.IO.File.Exists(Percorsologo) Then
 
-            e.Graphics.DrawImage(Image.FromFile(Percorsologo), 350, 20, 100, 100)
+            Dim Logo As Image = Image.FromFile(Percorsologo)
+            e.Graphics.DrawImage(Logo, 350, 20, 100, 100)
+            Logo.Dispose()
             Stringa = (Reader1(1)).ToString
             Stringa = "COMUNE DI " & (Reader1(1)).ToString
             ' This centres the text on the 800-wide page using an estimated 22 pixels per
@@ -90,7 +93,7 @@ Partial Public Class SchedaLicenza
         e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 130, 465)
         ' Whether Button6 is visible chooses between the closure wording and the new-shop wording.
         If Button6.Visible Then
-            Stringa = "CESSAZIONE ATTIVITA'"
+            Oggetto = "CESSAZIONE ATTIVITA'"
             Stringa = "Per gli adempimenti di competenza, unitamente alla presente si trasmettono copie delle"
             e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 65, 520)
             Stringa = "Autorizzazioni Amministrative 'di esercizio di commercio al dettaglio di vicinato'"
@@ -101,16 +104,15 @@ Partial Public Class SchedaLicenza
             e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 65, 560)
 
         Else
-            Stringa = "NUOVI ESERCIZI"
+            Oggetto = "NUOVI ESERCIZI"
             Stringa = "Per gli adempimenti di competenza, unitamente alla presente si trasmettono copie dei"
             e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 65, 520)
             Stringa = "COM1 'esercizio di commercio al dettaglio di vicinato', inizio attività ,della ditta:"
             e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 65, 540)
 
         End If
-        ' Stringa still holds the last text set in the branch above, so this line repeats the
-        ' closure line or the COM1 line at y = 485.
-        e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 130, 485)
+        ' The subject's second line, at y = 485: the closure or the new-shop title set above.
+        e.Graphics.DrawString(Oggetto, FontArialGrassetto11, Brushes.Black, 130, 485)
 
         ' The shop details print in one row at y = 660, placed in columns by their x offsets.
         Stringa = TextBox5.Text & " " & TextBox4.Text
@@ -153,6 +155,9 @@ Partial Public Class SchedaLicenza
         If objConnection.State = ConnectionState.Open Then
             objConnection.Close()
         End If
+        For Each Carattere As Font In {FontArial8, FontArial10, FontArialGrassetto11, FontArialGrasseto14, FontArialGrassetto26, FontArialGrassetto7}
+            Carattere.Dispose()
+        Next
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
