@@ -370,12 +370,14 @@ Partial Public Class Principale
                         Dim objCommandDATAOPER As OleDb.OleDbCommand
                         Dim objDataReaderDATAOPER As OleDb.OleDbDataReader
                         ' Ordering by ID makes the first row the oldest operation. If Operazioni
-                        ' is empty, Read() returns False and Item(0) throws.
+                        ' is empty, the install date stays as it is.
                         strSQLcontrollo01 = "SELECT Data FROM Operazioni ORDER BY ID"
                         objCommandDATAOPER = New OleDb.OleDbCommand(strSQLcontrollo01, objConnectionOpe)
                         objDataReaderDATAOPER = objCommandDATAOPER.ExecuteReader()
-                        objDataReaderDATAOPER.Read()
-                        Dim Dattara As Date = objDataReaderDATAOPER.Item(0)
+                        Dim Dattara As Date
+                        If objDataReaderDATAOPER.Read() Then
+                            Dattara = objDataReaderDATAOPER.Item(0)
+                        End If
                         objDataReaderDATAOPER.Close()
                         If objConnectionOpe.State = ConnectionState.Open Then
                             objConnectionOpe.Close()
@@ -387,7 +389,9 @@ Partial Public Class Principale
                         Dim objCommandDatiagg As OleDb.OleDbCommand
                         Dim objDataReaderDatiagg As OleDb.OleDbDataAdapter
                         objCommandDatiagg = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
-                        objDataReaderDatiagg = objCommandDatiagg.ExecuteScalar()
+                        If Dattara <> Nothing Then
+                            objDataReaderDatiagg = objCommandDatiagg.ExecuteScalar()
+                        End If
                         MsgBox("Postazione impostata come CLIENT." + vbCr + _
                                "Il software sarà riavviato per rendere effettive le modifiche.", _
                                MsgBoxStyle.Information)
@@ -414,16 +418,20 @@ Partial Public Class Principale
                 Dim objDataReaderDATAOPER As OleDb.OleDbDataReader
                 strSQLcontrollo01 = "SELECT Data FROM Operazioni ORDER BY ID"
                 ' Here the oldest operation is read from the database open on objConnection, not
-                ' from a newly chosen file.
+                ' from a newly chosen file. If it is empty, the install date stays as it is.
                 objCommandDATAOPER = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
                 objDataReaderDATAOPER = objCommandDATAOPER.ExecuteReader()
-                objDataReaderDATAOPER.Read()
-                Dim Dattara As Date = objDataReaderDATAOPER.Item(0)
+                Dim Dattara As Date
+                If objDataReaderDATAOPER.Read() Then
+                    Dattara = objDataReaderDATAOPER.Item(0)
+                End If
                 objDataReaderDATAOPER.Close()
                 strSQLcontrollo01 = "UPDATE DatiSoftware SET DataInstall='" & Dattara.Month & "/" & _
                                        Dattara.Day & "/" & Dattara.Year & "' WHERE ID=0"
                 Dim objCommandDatiagg As OleDb.OleDbCommand = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
-                Dim objDataAdapterDatiagg As OleDb.OleDbDataAdapter = objCommandDatiagg.ExecuteScalar()
+                If Dattara <> Nothing Then
+                    Dim objDataAdapterDatiagg As OleDb.OleDbDataAdapter = objCommandDatiagg.ExecuteScalar()
+                End If
                 ' Done before the restart message so any code that runs while closing uses the
                 ' local database path.
                 Me.TextBox5.Text = Application.StartupPath + "\Database.mdb"

@@ -42,6 +42,20 @@ Public Class MenuTest
     End Sub
 
     <Test>
+    Public Sub DaServerAClientSenzaOperazioniTieneLaDataDInstallazione()
+        Dim Server = Path.Combine(Prove, "ServerDatabase.mdb")
+        NuovoDatabase()
+        File.Copy(Database, Server, True)
+        Dim Installato = Valore("SELECT DataInstall FROM DatiSoftware")
+        Dim f = Avvia()
+        Rispondi("Yes", "Open:" & Server, "Yes", "OK")
+        f.ServerClientToolStripMenuItem.PerformClick()
+        Assert.That(Messaggi.Last(), Does.Contain("Postazione impostata come CLIENT"))
+        Assert.That(f.IsDisposed)
+        Assert.That(Valore("SELECT DataInstall FROM DatiSoftware"), [Is].EqualTo(Installato))
+    End Sub
+
+    <Test>
     Public Sub DaClientAServer()
         NuovoDatabase("INSERT INTO Table19 (CODICE,note1) VALUES ('NET','" & Spostato(Database) & "')",
                       "INSERT INTO Operazioni (Data) VALUES ('" & Giorno(5) & "')")
