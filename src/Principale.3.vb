@@ -168,11 +168,11 @@ Partial Public Class Principale
                     If Me.BackgroundWorker1.IsBusy <> True Then
                         Me.BackgroundWorker1.RunWorkerAsync()
                     End If
+                    MODVaggDB(Int(datiApacheTXT(0).ToString))
                 Else
                     MsgBox("ATTENZIONE!!!" & vbCr & "Impossibile trovare il file Aggiornamenti" & vbCr & "La funzione Aggiornamento sarà inattiva." & vbCr & vbCr & "Per risolvere il problema collegare i pc ad internet e riavviare il software." & vbCr & "oppure contattare il fornitore al numero 0123/456789", MsgBoxStyle.Critical)
                     Me.AggiornamentoSoftwareToolStripMenuItem.Enabled = False
                 End If
-                MODVaggDB(Int(datiApacheTXT(0).ToString))
             End If
 
         Catch ex As Exception
