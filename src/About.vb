@@ -11,7 +11,7 @@ Public Class About
 
     ''' <summary>
     ''' The database is expected next to the executable. The connection belongs to this form and
-    ''' stays open after loading.
+    ''' is closed once loading has read the licence.
     ''' </summary>
     Dim objConnection As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;" & _
     "Data Source=" & System.Windows.Forms.Application.StartupPath & "\Database.mdb;" & _
@@ -101,6 +101,7 @@ Sistema:
             demo()
         End If
         objdatareader.Close()
+        objConnection.Close()
 
         Exit Sub
 Sistema:
