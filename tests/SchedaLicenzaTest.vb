@@ -56,22 +56,18 @@ Public Class SchedaLicenzaTest
         s.Button6.PerformClick()
         Assert.That(Messaggi.Count, [Is].EqualTo(1))
         Assert.That(s.PrintDocument4.PrinterSettings.PrinterName, [Is].EqualTo("PDF"))
-        ' The page as the preview draws it: the town's heading and the licence's row are there.
+        ' The page as the preview draws it: the town's heading and the licence's row are there, and
+        ' the subject's second line (y 485) is the closure title, then with Button6 hidden the
+        ' new-shop title: not a copy of the last line of the text below it (y 560, then 540).
         Dim Anteprima As New Drawing.Printing.PreviewPrintController
         s.PrintDocument4.PrintController = Anteprima
-        s.PrintDocument4.Print()
-        Dim Pagina = CType(Anteprima.GetPreviewPageInfo().Single().Image, Drawing.Image)
-        Using b As New Drawing.Bitmap(Pagina)
-            Dim Scritta = Function(y As Integer) Enumerable.Range(60, 700).Any(Function(x) b.GetPixel(x, y).A > 128 And b.GetPixel(x, y).GetBrightness() < 0.5)
-            Assert.That(Scritta(145) And Scritta(665) And Not Scritta(620))
-        End Using
-        ' The subject's second line (y 485) is the closure title, then with Button6 hidden the
-        ' new-shop title: not a copy of the last line of the text below it (y 560, then 540).
         For Each Ultima In {560, 540}
             s.PrintDocument4.Print()
             Using b As New Drawing.Bitmap(CType(Anteprima.GetPreviewPageInfo().Single().Image, Drawing.Image))
-                Dim Riga = Function(x As Integer, y As Integer) String.Concat(From dy In Enumerable.Range(0, 16) From dx In Enumerable.Range(0, 300)
-                                                                              Select If(b.GetPixel(x + dx, y + dy).A > 128 And b.GetPixel(x + dx, y + dy).GetBrightness() < 0.5, 1, 0))
+                Dim Scuro = Function(x As Integer, y As Integer) b.GetPixel(x, y).A > 128 And b.GetPixel(x, y).GetBrightness() < 0.5
+                Dim Scritta = Function(y As Integer) Enumerable.Range(60, 700).Any(Function(x) Scuro(x, y))
+                Dim Riga = Function(x As Integer, y As Integer) String.Concat(From dy In Enumerable.Range(0, 16) From dx In Enumerable.Range(0, 300) Select If(Scuro(x + dx, y + dy), 1, 0))
+                Assert.That(Scritta(145) And Scritta(665) And Not Scritta(620))
                 Assert.That(Riga(130, 485) <> Riga(65, Ultima))
             End Using
             s.Button6.Visible = False
