@@ -40,10 +40,9 @@ Public Class About
         ' Any failure shows a message and appends a line to Error.log in the startup folder. Erl
         ' is 0 unless the procedure carries VB line numbers.
         On Error GoTo Sistema
-        Dim P As Process
         ' Process.Start goes through the shell here, so the bare address is handed to the system's
         ' default handler.
-        P = Process.Start(SitoWeb)
+        Process.Start(SitoWeb)
         Exit Sub
 Sistema:
         MsgBox("Unexpected error" & _
@@ -117,9 +116,6 @@ Sistema:
         On Error GoTo Sistema
         Dim objcommand, objcommand2, objcommand4 As OleDbCommand
         Dim objdatareader, objdatareader2, objdatareader3 As OleDbDataReader
-
-        Dim comandosql As New OleDbCommand()
-        comandosql.Connection = objConnection
 
         'NUMERO VERSIONE SOFTWARE
         Dim strsql As String = "SELECT NumeroV FROM TABNumeroV WHERE ID=0"

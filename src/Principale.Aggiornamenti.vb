@@ -94,8 +94,7 @@ Partial Public Class Principale
                     Cmd2.Parameters.AddWithValue("@Vers", Di2)
                     Cmd2.Parameters.AddWithValue("@Numero", VolumeSerialNumber.ToString)
                     Cmd2.Parameters.AddWithValue("@Prodotto", Me.NomeProdotto)
-                    Dim rd2 As MySql.Data.MySqlClient.MySqlDataAdapter
-                    rd2 = Cmd2.ExecuteScalar
+                    Cmd2.ExecuteScalar()
                 Else
                     CercaStringa = "INSERT INTO `Utenze` (ID,Numero,Prodotto,Data,DEMO,Vers) VALUES (NULL,@Numero,@Prodotto,@Data,@DEMO,@Vers)"
                     Dim Cmd2 As New MySql.Data.MySqlClient.MySqlCommand(CercaStringa, connSQUL)
@@ -104,8 +103,7 @@ Partial Public Class Principale
                     Cmd2.Parameters.AddWithValue("@Data", Scad)
                     Cmd2.Parameters.AddWithValue("@DEMO", StoccoBloccoDemo)
                     Cmd2.Parameters.AddWithValue("@Vers", Di2)
-                    Dim rd2 As MySql.Data.MySqlClient.MySqlDataAdapter
-                    rd2 = Cmd2.ExecuteScalar
+                    Cmd2.ExecuteScalar()
                 End If
 
                 Dim CercaStringa2 As String
@@ -188,11 +186,10 @@ Partial Public Class Principale
             End If
 
             Dim DBmodifica As System.Data.OleDb.OleDbCommand
-            Dim AdapterDBmodifica As System.Data.OleDb.OleDbDataAdapter
             Dim DBcorrente As String
             DBcorrente = "UPDATE AggiornamentiV SET Numero=" & NewNumV & " WHERE ID=1"
             DBmodifica = New OleDbCommand(DBcorrente, objConnection)
-            AdapterDBmodifica = DBmodifica.ExecuteScalar
+            DBmodifica.ExecuteScalar()
 
             If Me.objConnection.State = ConnectionState.Open Then
                 Me.objConnection.Close()
@@ -235,7 +232,6 @@ Partial Public Class Principale
     End Sub
 
     Private Sub AutoAGG()
-        Dim i As Object
         If File.Exists(Application.StartupPath + "/TORVALIOAggiornamenti.exe") = False Then
             MsgBox("Il supporto per l'aggiornamento automatico non è stato installato.")
             Exit Sub
@@ -246,15 +242,11 @@ Partial Public Class Principale
         If System.IO.File.Exists(Application.StartupPath & "\AutoBackup\" & System.DateTime.Today.Year & System.DateTime.Today.Month & ".mdb") = True Then
         Else
             System.IO.Directory.CreateDirectory(Application.StartupPath & "\AutoBackup")
-            Dim stringa As String
-            stringa = Me.TextBox5.Text
-            System.IO.File.Copy(stringa, Application.StartupPath & "\AutoBackup\" & System.DateTime.Today.Year & System.DateTime.Today.Month & ".mdb", True)
+            System.IO.File.Copy(Me.TextBox5.Text, Application.StartupPath & "\AutoBackup\" & System.DateTime.Today.Year & System.DateTime.Today.Month & ".mdb", True)
             OneSave = 1
         End If
         Try
-            Dim PATH As String
-            PATH = Application.StartupPath & "/TORVALIOAggiornamenti.exe"
-            i = Shell(PATH, vbNormalFocus)
+            Shell(Application.StartupPath & "/TORVALIOAggiornamenti.exe", vbNormalFocus)
         Catch ex As Exception
             System.Diagnostics.Process.Start(Application.StartupPath & "/TORVALIOAggiornamenti.exe", "open")
         End Try
@@ -278,10 +270,9 @@ Partial Public Class Principale
         If NumGo = 0 Then
 
             Dim DBmodifica As System.Data.OleDb.OleDbCommand
-            Dim AdapterDBmodifica As System.Data.OleDb.OleDbDataAdapter
             Dim DBcorrente As String = "INSERT INTO TABNumeroV (ID,NumeroV ) VALUES (0," & NumeroV & ")"
             DBmodifica = New OleDbCommand(DBcorrente, objConnection)
-            AdapterDBmodifica = DBmodifica.ExecuteScalar
+            DBmodifica.ExecuteScalar()
 
 
         Else
@@ -306,11 +297,10 @@ Partial Public Class Principale
             ElseIf Risultato01 < Me.NumeroV Then
 
                 Dim DBmodifica As System.Data.OleDb.OleDbCommand
-                Dim AdapterDBmodifica As System.Data.OleDb.OleDbDataAdapter
                 Dim DBcorrente As String
                 DBcorrente = "UPDATE TABNumeroV SET NumeroV=" & NumeroV & " WHERE ID=0"
                 DBmodifica = New OleDbCommand(DBcorrente, objConnection)
-                AdapterDBmodifica = DBmodifica.ExecuteScalar
+                DBmodifica.ExecuteScalar()
 
 
             End If
@@ -324,9 +314,7 @@ Partial Public Class Principale
     End Sub
 
     Private Sub ScadenzarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScadenzarioToolStripMenuItem.Click
-        Dim ControlloAck As Object
-        ControlloAck = controlli()
-        If ControlloAck = 0 Then
+        If controlli() = 0 Then
 
             Scadenzario.MdiParent = Me
             Scadenzario.Show()
@@ -343,11 +331,10 @@ Partial Public Class Principale
         End If
 
         Dim DBmodifica As System.Data.OleDb.OleDbCommand
-        Dim AdapterDBmodifica As System.Data.OleDb.OleDbDataAdapter
         Dim DBcorrente As String
         DBcorrente = "UPDATE DatiSoftware SET Sblocco='MMTETELISOGETERARADUPI' WHERE ID=0"
         DBmodifica = New OleDbCommand(DBcorrente, objConnection)
-        AdapterDBmodifica = DBmodifica.ExecuteScalar
+        DBmodifica.ExecuteScalar()
 
         If Me.objConnection.State = ConnectionState.Open Then
             Me.objConnection.Close()
@@ -398,13 +385,8 @@ Partial Public Class Principale
             Case MsgBoxResult.Yes
                 SalvataggioAUTOMATICO2()
 
-                Dim i As Object
                 Try
-                    Dim PATH As String
-
-
-                    PATH = Application.StartupPath & "/TORVALIOAggiornamenti.exe"
-                    i = Shell(PATH, vbNormalFocus)
+                    Shell(Application.StartupPath & "/TORVALIOAggiornamenti.exe", vbNormalFocus)
 
                 Catch ex As Exception
                     System.Diagnostics.Process.Start(Application.StartupPath & "/TORVALIOAggiornamenti.exe", "open")

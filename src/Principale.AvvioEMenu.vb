@@ -132,7 +132,6 @@ Partial Public Class Principale
                 objConnectionOpe.Open()
             End If
             Dim objCommand As OleDb.OleDbCommand
-            Dim objDataAdapter As OleDb.OleDbDataAdapter
             'inserisco nel db e scrivo il report
             Dim valore000 As String = TextBox6.Text
             ' Quotes in the user name are doubled because the value is placed inside a SQL string
@@ -142,7 +141,7 @@ Partial Public Class Principale
             ' the current culture's date text.
             SqlOPER = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Avviato il procedimento per l''assistenza remota" & "','" & valore000 & "');"
             objCommand = New OleDb.OleDbCommand(SqlOPER, objConnectionOpe)
-            objDataAdapter = objCommand.ExecuteScalar()
+            objCommand.ExecuteScalar()
             If objConnection.State = ConnectionState.Open Then
                 objConnection.Close()
             End If
@@ -197,7 +196,7 @@ Partial Public Class Principale
                 "Prot text(255), IndirizzoCCIAA text(255)," + _
                 "RespUffComm text(255))"
             Dim objCommandcontroll001 As OleDb.OleDbCommand = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
-            Dim objDataAdaptercontroll001 As OleDb.OleDbDataAdapter = objCommandcontroll001.ExecuteScalar()
+            objCommandcontroll001.ExecuteScalar()
             If objConnection.State = ConnectionState.Open Then
                 objConnection.Close()
             End If
@@ -295,7 +294,7 @@ Partial Public Class Principale
                             strSQLcontrollo01 = "UPDATE Table19 SET note1=? WHERE CODICE='NET'"
                             Dim objCommandcontroll002 As OleDb.OleDbCommand = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
                             objCommandcontroll002.Parameters.AddWithValue("@note1", PatCriptato001)
-                            Dim objDataAdaptercontroll002 As OleDb.OleDbDataAdapter = objCommandcontroll002.ExecuteScalar()
+                            objCommandcontroll002.ExecuteScalar()
                             MsgBox("Client Collegato.", MsgBoxStyle.Information)
                             Me.Text = "TORVALIO Licenze - modalità Client"
                         Else
@@ -363,7 +362,7 @@ Partial Public Class Principale
                         strSQLcontrollo01 = "INSERT INTO Table19 (note1,CODICE) VALUES (?,'NET')"
                         Dim objCommandcontroll002 As OleDb.OleDbCommand = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
                         objCommandcontroll002.Parameters.AddWithValue("@note1", PatCriptato001)
-                        Dim objDataAdaptercontroll002 As OleDb.OleDbDataAdapter = objCommandcontroll002.ExecuteScalar()
+                        objCommandcontroll002.ExecuteScalar()
                         If objConnectionOpe.State = ConnectionState.Closed Then
                             objConnectionOpe.Open()
                         End If
@@ -387,10 +386,9 @@ Partial Public Class Principale
                         strSQLcontrollo01 = "UPDATE DatiSoftware SET DataInstall='" & Dattara.Month & "/" & _
                                       Dattara.Day & "/" & Dattara.Year & "' WHERE ID=0"
                         Dim objCommandDatiagg As OleDb.OleDbCommand
-                        Dim objDataReaderDatiagg As OleDb.OleDbDataAdapter
                         objCommandDatiagg = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
                         If Dattara <> Nothing Then
-                            objDataReaderDatiagg = objCommandDatiagg.ExecuteScalar()
+                            objCommandDatiagg.ExecuteScalar()
                         End If
                         MsgBox("Postazione impostata come CLIENT." + vbCr + _
                                "Il software sarà riavviato per rendere effettive le modifiche.", _
@@ -413,7 +411,7 @@ Partial Public Class Principale
                 ' Removing every NET row makes the next start run in server mode.
                 strSQLcontrollo01 = "DELETE FROM Table19 WHERE CODICE='NET'"
                 Dim objCommandcontroll002 As OleDb.OleDbCommand = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
-                Dim objDataAdaptercontroll002 As OleDb.OleDbDataAdapter = objCommandcontroll002.ExecuteScalar()
+                objCommandcontroll002.ExecuteScalar()
                 Dim objCommandDATAOPER As OleDb.OleDbCommand
                 Dim objDataReaderDATAOPER As OleDb.OleDbDataReader
                 strSQLcontrollo01 = "SELECT Data FROM Operazioni ORDER BY ID"
@@ -430,7 +428,7 @@ Partial Public Class Principale
                                        Dattara.Day & "/" & Dattara.Year & "' WHERE ID=0"
                 Dim objCommandDatiagg As OleDb.OleDbCommand = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
                 If Dattara <> Nothing Then
-                    Dim objDataAdapterDatiagg As OleDb.OleDbDataAdapter = objCommandDatiagg.ExecuteScalar()
+                    objCommandDatiagg.ExecuteScalar()
                 End If
                 ' Done before the restart message so any code that runs while closing uses the
                 ' local database path.
@@ -457,7 +455,6 @@ Partial Public Class Principale
             objConnection.Open()
         End If
         Dim objCommand As OleDb.OleDbCommand
-        Dim objDataAdapter As OleDb.OleDbDataAdapter
 
         ' Counting first keeps a single 'Sfondo' row in Table19. It is updated if present and
         ' inserted only when missing.
@@ -472,11 +469,11 @@ Partial Public Class Principale
             ' 'SfondoBase' with an empty CampoA2 marks the built-in background.
             strSQLSOTO1 = "UPDATE Table19 SET CampoA1='SfondoBase',CampoA2='' WHERE CODICE='Sfondo'"
             objCommand = New OleDb.OleDbCommand(strSQLSOTO1, objConnection)
-            objDataAdapter = objCommand.ExecuteScalar()
+            objCommand.ExecuteScalar()
         Else
             strSQLSOTO1 = "INSERT INTO Table19 (CODICE,CampoA1,CampoA2) VALUES ('Sfondo','SfondoBase','')"
             objCommand = New OleDb.OleDbCommand(strSQLSOTO1, objConnection)
-            objDataAdapter = objCommand.ExecuteScalar()
+            objCommand.ExecuteScalar()
         End If
         ' The built-in image comes from ArcImg.PictureBox8. No file on disk is involved.
         Me.BackgroundImage = ArcImg.PictureBox8.Image
@@ -491,10 +488,9 @@ Partial Public Class Principale
         Dim valorl00002 As String = TextBox6.Text
         valorl00002 = valorl00002.Replace("'", "''")
         Dim objCommandOPER As OleDb.OleDbCommand
-        Dim objDataReaderOPER As OleDb.OleDbDataAdapter
         strSQLSOTO1 = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Selezionato lo Sfodno Predefinito" & "','" & valorl00002 & "');"
         objCommandOPER = New OleDb.OleDbCommand(strSQLSOTO1, objConnectionOpe)
-        objDataReaderOPER = objCommandOPER.ExecuteScalar()
+        objCommandOPER.ExecuteScalar()
         If objConnectionOpe.State = ConnectionState.Open Then
             objConnectionOpe.Close()
         End If
@@ -534,7 +530,6 @@ Partial Public Class Principale
                 objConnection.Open()
             End If
             Dim objCommand As OleDb.OleDbCommand
-            Dim objDataAdapter As OleDb.OleDbDataAdapter
             Dim strSQLSOTO1 As Object = "SELECT count(*) FROM Table19 WHERE CODICE='Sfondo'"
             objCommand = New OleDb.OleDbCommand(strSQLSOTO1, objConnection)
             Dim valsot As Object
@@ -548,12 +543,12 @@ Partial Public Class Principale
                 strSQLSOTO1 = "UPDATE Table19 SET CampoA1='SfondoPersonalizzato',CampoA2=? WHERE CODICE='Sfondo'"
                 objCommand = New OleDb.OleDbCommand(strSQLSOTO1, objConnection)
                 objCommand.Parameters.AddWithValue("@CampoA2", ext)
-                objDataAdapter = objCommand.ExecuteScalar()
+                objCommand.ExecuteScalar()
             Else
                 strSQLSOTO1 = "INSERT INTO Table19 (CODICE,CampoA1,CampoA2) VALUES ('Sfondo','SfondoPersonalizzato',?)"
                 objCommand = New OleDb.OleDbCommand(strSQLSOTO1, objConnection)
                 objCommand.Parameters.AddWithValue("@CampoA2", ext)
-                objDataAdapter = objCommand.ExecuteScalar()
+                objCommand.ExecuteScalar()
             End If
             ' The image is loaded from the copy, so it still loads if the original file is later
             ' moved.
@@ -569,10 +564,9 @@ Partial Public Class Principale
             Dim valorl00002 As String = TextBox6.Text
             valorl00002 = valorl00002.Replace("'", "''")
             Dim objCommandOPER As OleDb.OleDbCommand
-            Dim objDataReaderOPER As OleDb.OleDbDataAdapter
             strSQLSOTO1 = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Selezionato uno Sfodno Personalizzato" & "','" & valorl00002 & "');"
             objCommandOPER = New OleDb.OleDbCommand(strSQLSOTO1, objConnectionOpe)
-            objDataReaderOPER = objCommandOPER.ExecuteScalar()
+            objCommandOPER.ExecuteScalar()
             If objConnectionOpe.State = ConnectionState.Open Then
                 objConnectionOpe.Close()
             End If

@@ -24,11 +24,9 @@ Partial Public Class SchedaLicenza
         On Error Resume Next
         Dim CercaImpostazioniComcando As System.Data.OleDb.OleDbCommand
         Dim Reader1 As System.Data.OleDb.OleDbDataReader
-        Dim ComandoSql As New System.Data.OleDb.OleDbCommand
         If objConnection.State = ConnectionState.Closed Then
             objConnection.Open()
         End If
-        ComandoSql.Connection = objConnection
 
         Dim FontArial8 As New Font("Arial", 8)
         Dim FontArial10 As New Font("Arial", 10)
@@ -67,7 +65,6 @@ Partial Public Class SchedaLicenza
             Dim Logo As Image = Image.FromFile(Percorsologo)
             e.Graphics.DrawImage(Logo, 350, 20, 100, 100)
             Logo.Dispose()
-            Stringa = (Reader1(1)).ToString
             Stringa = "COMUNE DI " & (Reader1(1)).ToString
             ' This centres the text on the 800-wide page using an estimated 22 pixels per
             ' character; for example, a 20-character string starts at x = 180. The province line
@@ -183,7 +180,6 @@ Partial Public Class SchedaLicenza
         Dim cmd As System.Data.OleDb.OleDbCommand
 
         Dim DataDisattivazione As Date
-        Dim ADP As System.Data.OleDb.OleDbDataAdapter
 
         Dim NoteDaSalvare As String
 
@@ -231,7 +227,7 @@ Partial Public Class SchedaLicenza
         cmd.Parameters.AddWithValue("@Note3", Note(2))
         cmd.Parameters.AddWithValue("@Note4", Note(3))
         cmd.Parameters.AddWithValue("@ID", ID)
-        ADP = cmd.ExecuteScalar
+        cmd.ExecuteScalar()
 
         If objConnection.State = ConnectionState.Open Then
             objConnection.Close()
