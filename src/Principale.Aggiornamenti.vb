@@ -52,7 +52,7 @@ Partial Public Class Principale
     Private Sub ControlloOnLine()
         Dim connSQUL As New MySql.Data.MySqlClient.MySqlConnection("Data Source=sql7.freemysqlhosting.net;Database=YOUR_DATABASE;User=YOUR_USER;Password=YOUR_PASSWORD;Connect Timeout=30;")
         Dim objConnectionLocale As OleDbConnection
-        objConnectionLocale = New OleDbConnection(("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Database.mdb;Persist Security Info=False"))
+        objConnectionLocale = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Database.mdb;Persist Security Info=False")
         Dim StoccoBloccoDemo As String
         Dim VolumeSerialNumber As Integer
         Dim result As Integer
@@ -66,7 +66,7 @@ Partial Public Class Principale
         Else
             StoccoBloccoDemo = "LICENZA"
         End If
-        Di2 = "" & 6 + Me.NumeroV.ToString.Substring(3, 1) & "." & Me.NumeroV.ToString.Substring(4, 1) & "." & Me.NumeroV.ToString.Substring(5, 2) & ""
+        Di2 = 6 + Me.NumeroV.ToString.Substring(3, 1) & "." & Me.NumeroV.ToString.Substring(4, 1) & "." & Me.NumeroV.ToString.Substring(5, 2)
         Try
             ConnessioneInternet()
             If Connessione = True And (StatoInternet = 81 Or StatoInternet = 18 Or StatoInternet = 82 Or StatoInternet = 86) Then
@@ -85,7 +85,7 @@ Partial Public Class Principale
                 rd.Read()
                 fieldValue4 = rd(0)
                 rd.Close()
-                Scad = "" & System.DateTime.Today.Year & "-" & System.DateTime.Today.Month & "-" & System.DateTime.Today.Day & ""
+                Scad = System.DateTime.Today.Year & "-" & System.DateTime.Today.Month & "-" & System.DateTime.Today.Day
                 If fieldValue4 > 0 Then
                     CercaStringa = "UPDATE `Utenze` SET `Data`=@Data,`DEMO`=@DEMO,`Vers`=@Vers WHERE `Numero`=@Numero AND `Prodotto`=@Prodotto"
                     Dim Cmd2 As New MySql.Data.MySqlClient.MySqlCommand(CercaStringa, connSQUL)
@@ -160,13 +160,13 @@ Partial Public Class Principale
             websiteTemp = System.Text.Encoding.ASCII.GetString(wc.DownloadData(New Uri(szURL)))
             datiApacheTXT = websiteTemp.Split(separatore2, StringSplitOptions.RemoveEmptyEntries)
 
-            If Me.NumeroVagg < Int(datiApacheTXT(0).ToString) Then
+            If Me.NumeroVagg < Int(datiApacheTXT(0)) Then
                 ConnessioneInternet()
                 If Connessione = True And (StatoInternet = 81 Or StatoInternet = 18 Or StatoInternet = 82 Or StatoInternet = 86) Then
                     If Me.BackgroundWorker1.IsBusy <> True Then
                         Me.BackgroundWorker1.RunWorkerAsync()
                     End If
-                    MODVaggDB(Int(datiApacheTXT(0).ToString))
+                    MODVaggDB(Int(datiApacheTXT(0)))
                 Else
                     MsgBox("ATTENZIONE!!!" & vbCr & "Impossibile trovare il file Aggiornamenti" & vbCr & "La funzione Aggiornamento sarà inattiva." & vbCr & vbCr & "Per risolvere il problema collegare i pc ad internet e riavviare il software." & vbCr & "oppure contattare il fornitore al numero 0123/456789", MsgBoxStyle.Critical)
                     Me.AggiornamentoSoftwareToolStripMenuItem.Enabled = False
@@ -215,7 +215,7 @@ Partial Public Class Principale
             websiteTemp = System.Text.Encoding.ASCII.GetString(wc.DownloadData(New Uri(szURL)))
             datiApacheTXT = websiteTemp.Split(separatore2, StringSplitOptions.RemoveEmptyEntries)
 
-            If Me.NumeroV < Int(datiApacheTXT(0).ToString) Then
+            If Me.NumeroV < Int(datiApacheTXT(0)) Then
                 Dim varMesso As String
                 varMesso = "State utilizzando la versione " & 6 + Me.NumeroV.ToString.Substring(3, 1) & "." & Me.NumeroV.ToString.Substring(4, 1) & "." & Me.NumeroV.ToString.Substring(5, 2) & " " & vbCrLf & "E' disponibile l'aggiornamento alla versione " & 6 + datiApacheTXT(0).Substring(3, 1) & "." & datiApacheTXT(0).Substring(4, 1) & "." & datiApacheTXT(0).Substring(5, 2) & " " & vbCrLf & "Si desidera aggiornare il software ora?"
                 Select Case MsgBox(varMesso, MsgBoxStyle.YesNo)
@@ -288,7 +288,7 @@ Partial Public Class Principale
             rd2.Close()
 
             If Risultato01 > Me.NumeroV Then
-                Select Case MsgBox("ATTENZIONE!!!" & vbCr & "Si consiglia di aggiornare la versione del software prima di continuare." & vbCr & vbCr & "Aggiornare automaticamente ora?", (MsgBoxStyle.YesNo), "Sincronizzazione Aggionramenti per uso di rete")
+                Select Case MsgBox("ATTENZIONE!!!" & vbCr & "Si consiglia di aggiornare la versione del software prima di continuare." & vbCr & vbCr & "Aggiornare automaticamente ora?", MsgBoxStyle.YesNo, "Sincronizzazione Aggionramenti per uso di rete")
                     Case MsgBoxResult.Yes
                         AutoAGG()
                     Case MsgBoxResult.No
@@ -365,7 +365,7 @@ Partial Public Class Principale
             websiteTemp = System.Text.Encoding.ASCII.GetString(wc.DownloadData(New Uri(szURL)))
             datiApacheTXT = websiteTemp.Split(separatore2, StringSplitOptions.RemoveEmptyEntries)
 
-            If Me.NumeroV < Int(datiApacheTXT(0).ToString) Then
+            If Me.NumeroV < Int(datiApacheTXT(0)) Then
             Else
                 Dim varMesso As String
                 varMesso = "Si dispone già dell'ultimo aggiornamento disponibile."
@@ -404,7 +404,7 @@ Partial Public Class Principale
     Private Sub SalvataggioAUTOMATICO2()
         Dim NomeFileBakup As String
         Try
-            NomeFileBakup = "" & System.DateTime.Today.Year & System.DateTime.Today.Month & System.DateTime.Today.Day & "-" & System.DateTime.Now.Millisecond & ".mdb"
+            NomeFileBakup = System.DateTime.Today.Year & System.DateTime.Today.Month & System.DateTime.Today.Day & "-" & System.DateTime.Now.Millisecond & ".mdb"
 
             If controlli() = 0 Then
                 If File.Exists(Application.StartupPath + "\AutoBackup\" + NomeFileBakup) = True Then

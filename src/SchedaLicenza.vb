@@ -65,17 +65,17 @@ Partial Public Class SchedaLicenza
             Dim Logo As Image = Image.FromFile(Percorsologo)
             e.Graphics.DrawImage(Logo, 350, 20, 100, 100)
             Logo.Dispose()
-            Stringa = "COMUNE DI " & (Reader1(1)).ToString
+            Stringa = "COMUNE DI " & Reader1(1).ToString
             ' This centres the text on the 800-wide page using an estimated 22 pixels per
             ' character; for example, a 20-character string starts at x = 180. The province line
             ' below uses 8 pixels per character.
             e.Graphics.DrawString(Stringa, FontArialGrassetto26, Brushes.Black, 400 - (Stringa.Length / 2) * 22, 130)
-            Stringa = "Provincia di " & (Reader1(5)).ToString
+            Stringa = "Provincia di " & Reader1(5).ToString
             e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 400 - (Stringa.Length / 2) * 8, 180)
         Else
-            Stringa = "COMUNE DI " & (Reader1(1)).ToString
+            Stringa = "COMUNE DI " & Reader1(1).ToString
             e.Graphics.DrawString(Stringa, FontArialGrassetto26, Brushes.Black, 400 - (Stringa.Length / 2) * 22, 130)
-            Stringa = "Provincia di " & (Reader1(5)).ToString
+            Stringa = "Provincia di " & Reader1(5).ToString
             e.Graphics.DrawString(Stringa, FontArialGrassetto11, Brushes.Black, 400 - (Stringa.Length / 2) * 8, 180)
 
         End If
@@ -220,7 +220,7 @@ Partial Public Class SchedaLicenza
         ' must stay in this column order with ID last.
         NoteDaSalvare = "UPDATE Licenze SET DataDisattivazione=?,Note1=?,Note2=?,Note3=?,Note4=? WHERE ID=?"
 
-        cmd = New System.Data.OleDb.OleDbCommand((NoteDaSalvare), objConnection)
+        cmd = New System.Data.OleDb.OleDbCommand(NoteDaSalvare, objConnection)
         cmd.Parameters.AddWithValue("@DataDisattivazione", GiornoDataDisattivazione)
         cmd.Parameters.AddWithValue("@Note1", Note(0))
         cmd.Parameters.AddWithValue("@Note2", Note(1))
