@@ -46,10 +46,10 @@ Public Class About
         Exit Sub
 Sistema:
         MsgBox("Unexpected error" & _
-            Str(Err.Number) & " in Form " & Me.Name & _
+            Str(Err.Number) & " in Form " & Me.Name.ToString & _
             vbCrLf & "Contattare il Fornitore del Software per segnalare l'errore.")
         Dim Path As String = System.Windows.Forms.Application.StartupPath + "\Error.log"
-        System.IO.File.AppendAllText(Path, DateTime.Now.Day.ToString & "/" & DateTime.Now.Month.ToString & "/" & DateTime.Now.Year.ToString & " Ora:" & DateTime.Now.Hour & ":" & DateTime.Now.Minute & " - Error Number: " & Err.Number & " Line:" & Err.Erl & " in Form " & Me.Name & " - Descrizione Tecnica: " & Err.Description & vbCrLf)
+        System.IO.File.AppendAllText(Path, DateTime.Now.Day.ToString & "/" & DateTime.Now.Month.ToString & "/" & DateTime.Now.Year.ToString & " Ora:" & DateTime.Now.Hour & ":" & DateTime.Now.Minute & " - Error Number: " & Err.Number & " Line:" & Err.Erl & " in Form " & Me.Name.ToString & " - Descrizione Tecnica: " & Err.Description & vbCrLf)
     End Sub
 
     Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -85,9 +85,9 @@ Sistema:
         If objdatareader(0) = -2 Then
             ' NV needs at least 7 characters. For example, "0003102" gives 6+3=9, then "1" and
             ' "02", so the result is "9.1.02".
-            Dim comp As String = Int(6 + NV.Substring(1, 3))
-            Dim subnum As String = NV.Substring(4, 1)
-            Dim subden As String = NV.Substring(5, 2)
+            Dim comp As String = Int(6 + NV.ToString.Substring(1, 3))
+            Dim subnum As String = NV.ToString.Substring(4, 1)
+            Dim subden As String = NV.ToString.Substring(5, 2)
             TextBox2.Text = "Versione " & comp & "." & subnum & "." & subden & " " & vbCrLf & "Licenza d'uso valida solo su questo computer " & objdatareader(1).ToString & "970086 " & "Licenza:" & objdatareader(2).ToString
             TextBox3.Text = ""
         End If
@@ -105,10 +105,10 @@ Sistema:
         Exit Sub
 Sistema:
         MsgBox("Unexpected error" & _
-            Str(Err.Number) & " in Form " & Me.Name & _
+            Str(Err.Number) & " in Form " & Me.Name.ToString & _
             vbCrLf & "Contattare il Fornitore del Software per segnalare l'errore.")
         Dim Path As String = System.Windows.Forms.Application.StartupPath + "\Error.log"
-        System.IO.File.AppendAllText(Path, DateTime.Now.Day.ToString & "/" & DateTime.Now.Month.ToString & "/" & DateTime.Now.Year.ToString & " Ora:" & DateTime.Now.Hour & ":" & DateTime.Now.Minute & " - Error Number: " & Err.Number & " Line:" & Err.Erl & " in Form " & Me.Name & " - Descrizione Tecnica: " & Err.Description & vbCrLf)
+        System.IO.File.AppendAllText(Path, DateTime.Now.Day.ToString & "/" & DateTime.Now.Month.ToString & "/" & DateTime.Now.Year.ToString & " Ora:" & DateTime.Now.Hour & ":" & DateTime.Now.Minute & " - Error Number: " & Err.Number & " Line:" & Err.Erl & " in Form " & Me.Name.ToString & " - Descrizione Tecnica: " & Err.Description & vbCrLf)
 
     End Sub
 
@@ -116,6 +116,9 @@ Sistema:
         On Error GoTo Sistema
         Dim objcommand, objcommand2, objcommand4 As OleDbCommand
         Dim objdatareader, objdatareader2, objdatareader3 As OleDbDataReader
+
+        Dim comandosql As New OleDbCommand()
+        comandosql.Connection = objConnection
 
         'NUMERO VERSIONE SOFTWARE
         Dim strsql As String = "SELECT NumeroV FROM TABNumeroV WHERE ID=0"
@@ -141,17 +144,17 @@ Sistema:
         If GiorniDemo - data.Days = 1 Then
             ' Only the character at index 3 feeds the major number here, whereas controllalicenza
             ' uses indices 1 to 3.
-            TextBox2.Text = "Versione DEMO " & CStr(6 + NV.Substring(3, 1)) & "." & NV.Substring(4, 1) & "." & NV.Substring(5, 2) & vbCrLf & "PC N°:" & Principale.SERIALC.Text & vbCrLf & "Contattare il fornitore per acquistare il prodotto." & vbCrLf & "TEL : " & Ncell & " oppure " & Ntel & " oppure " & NtelTEC
+            TextBox2.Text = "Versione DEMO " & CStr(6 + NV.ToString.Substring(3, 1)) & "." & NV.ToString.Substring(4, 1) & "." & NV.ToString.Substring(5, 2) & vbCrLf & "PC N°:" & Principale.SERIALC.Text & vbCrLf & "Contattare il fornitore per acquistare il prodotto." & vbCrLf & "TEL : " & Ncell & " oppure " & Ntel & " oppure " & NtelTEC
             TextBox3.ForeColor = Color.Red
             TextBox3.Text = "La versione DEMO si bloccherà tra " & CStr(GiorniDemo - data.Days) & " giorno."
 
         ElseIf GiorniDemo - data.Days < ALLERT Then
-            TextBox2.Text = "Versione DEMO " & CStr(6 + NV.Substring(3, 1)) & "." & NV.Substring(4, 1) & "." & NV.Substring(5, 2) & vbCrLf & "PC N°:" & Principale.SERIALC.Text & vbCrLf & "Contattare il fornitore per acquistare il prodotto." & vbCrLf & "TEL : " & Ncell & " oppure " & Ntel & " oppure " & NtelTEC
+            TextBox2.Text = "Versione DEMO " & CStr(6 + NV.ToString.Substring(3, 1)) & "." & NV.ToString.Substring(4, 1) & "." & NV.ToString.Substring(5, 2) & vbCrLf & "PC N°:" & Principale.SERIALC.Text & vbCrLf & "Contattare il fornitore per acquistare il prodotto." & vbCrLf & "TEL : " & Ncell & " oppure " & Ntel & " oppure " & NtelTEC
             TextBox3.ForeColor = Color.OrangeRed
             TextBox3.Text = "La versione DEMO si bloccherà tra " & CStr(GiorniDemo - data.Days) & " giorni."
 
         Else
-            TextBox2.Text = "Versione DEMO " & CStr(6 + NV.Substring(3, 1)) & "." & NV.Substring(4, 1) & "." & NV.Substring(5, 2) & vbCrLf & "PC N°:" & Principale.SERIALC.Text & vbCrLf & "Contattare il fornitore per acquistare il prodotto." & vbCrLf & "TEL : " & Ncell & " oppure " & Ntel & " oppure " & NtelTEC
+            TextBox2.Text = "Versione DEMO " & CStr(6 + NV.ToString.Substring(3, 1)) & "." & NV.ToString.Substring(4, 1) & "." & NV.ToString.Substring(5, 2) & vbCrLf & "PC N°:" & Principale.SERIALC.Text & vbCrLf & "Contattare il fornitore per acquistare il prodotto." & vbCrLf & "TEL : " & Ncell & " oppure " & Ntel & " oppure " & NtelTEC
             TextBox3.ForeColor = Color.Green
             TextBox3.Text = "La versione DEMO si bloccherà tra " & CStr(GiorniDemo - data.Days) & " giorni."
         End If
@@ -160,10 +163,10 @@ Sistema:
 
 Sistema:
         MsgBox("Unexpected error" & _
-            Str(Err.Number) & " in Form " & Me.Name & _
+            Str(Err.Number) & " in Form " & Me.Name.ToString & _
             vbCrLf & "Contattare il Fornitore del Software per segnalare l'errore.")
         Dim Path As String = System.Windows.Forms.Application.StartupPath + "\Error.log"
-        System.IO.File.AppendAllText(Path, DateTime.Now.Day.ToString & "/" & DateTime.Now.Month.ToString & "/" & DateTime.Now.Year.ToString & " Ora:" & DateTime.Now.Hour & ":" & DateTime.Now.Minute & " - Error Number: " & Err.Number & " Line:" & Err.Erl & " in Form " & Me.Name & " - Descrizione Tecnica: " & Err.Description & vbCrLf)
+        System.IO.File.AppendAllText(Path, DateTime.Now.Day.ToString & "/" & DateTime.Now.Month.ToString & "/" & DateTime.Now.Year.ToString & " Ora:" & DateTime.Now.Hour & ":" & DateTime.Now.Minute & " - Error Number: " & Err.Number & " Line:" & Err.Erl & " in Form " & Me.Name.ToString & " - Descrizione Tecnica: " & Err.Description & vbCrLf)
     End Sub
 
     Private Sub About_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown

@@ -52,7 +52,7 @@ Partial Public Class Principale
     Private Sub ControlloOnLine()
         Dim connSQUL As New MySql.Data.MySqlClient.MySqlConnection("Data Source=sql7.freemysqlhosting.net;Database=YOUR_DATABASE;User=YOUR_USER;Password=YOUR_PASSWORD;Connect Timeout=30;")
         Dim objConnectionLocale As OleDbConnection
-        objConnectionLocale = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Database.mdb;Persist Security Info=False")
+        objConnectionLocale = New OleDbConnection(("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Database.mdb;Persist Security Info=False"))
         Dim StoccoBloccoDemo As String
         Dim VolumeSerialNumber As Integer
         Dim result As Integer
@@ -66,7 +66,7 @@ Partial Public Class Principale
         Else
             StoccoBloccoDemo = "LICENZA"
         End If
-        Di2 = 6 + Me.NumeroV.ToString.Substring(3, 1) & "." & Me.NumeroV.ToString.Substring(4, 1) & "." & Me.NumeroV.ToString.Substring(5, 2)
+        Di2 = "" & 6 + Me.NumeroV.ToString.Substring(3, 1) & "." & Me.NumeroV.ToString.Substring(4, 1) & "." & Me.NumeroV.ToString.Substring(5, 2) & ""
         Try
             ConnessioneInternet()
             If Connessione = True And (StatoInternet = 81 Or StatoInternet = 18 Or StatoInternet = 82 Or StatoInternet = 86) Then
@@ -85,7 +85,7 @@ Partial Public Class Principale
                 rd.Read()
                 fieldValue4 = rd(0)
                 rd.Close()
-                Scad = System.DateTime.Today.Year & "-" & System.DateTime.Today.Month & "-" & System.DateTime.Today.Day
+                Scad = "" & System.DateTime.Today.Year & "-" & System.DateTime.Today.Month & "-" & System.DateTime.Today.Day & ""
                 If fieldValue4 > 0 Then
                     CercaStringa = "UPDATE `Utenze` SET `Data`=@Data,`DEMO`=@DEMO,`Vers`=@Vers WHERE `Numero`=@Numero AND `Prodotto`=@Prodotto"
                     Dim Cmd2 As New MySql.Data.MySqlClient.MySqlCommand(CercaStringa, connSQUL)
@@ -94,7 +94,8 @@ Partial Public Class Principale
                     Cmd2.Parameters.AddWithValue("@Vers", Di2)
                     Cmd2.Parameters.AddWithValue("@Numero", VolumeSerialNumber.ToString)
                     Cmd2.Parameters.AddWithValue("@Prodotto", Me.NomeProdotto)
-                    Cmd2.ExecuteScalar()
+                    Dim rd2 As MySql.Data.MySqlClient.MySqlDataAdapter
+                    rd2 = Cmd2.ExecuteScalar
                 Else
                     CercaStringa = "INSERT INTO `Utenze` (ID,Numero,Prodotto,Data,DEMO,Vers) VALUES (NULL,@Numero,@Prodotto,@Data,@DEMO,@Vers)"
                     Dim Cmd2 As New MySql.Data.MySqlClient.MySqlCommand(CercaStringa, connSQUL)
@@ -103,7 +104,8 @@ Partial Public Class Principale
                     Cmd2.Parameters.AddWithValue("@Data", Scad)
                     Cmd2.Parameters.AddWithValue("@DEMO", StoccoBloccoDemo)
                     Cmd2.Parameters.AddWithValue("@Vers", Di2)
-                    Cmd2.ExecuteScalar()
+                    Dim rd2 As MySql.Data.MySqlClient.MySqlDataAdapter
+                    rd2 = Cmd2.ExecuteScalar
                 End If
 
                 Dim CercaStringa2 As String
@@ -331,10 +333,11 @@ Partial Public Class Principale
         End If
 
         Dim DBmodifica As System.Data.OleDb.OleDbCommand
+        Dim AdapterDBmodifica As System.Data.OleDb.OleDbDataAdapter
         Dim DBcorrente As String
         DBcorrente = "UPDATE DatiSoftware SET Sblocco='MMTETELISOGETERARADUPI' WHERE ID=0"
         DBmodifica = New OleDbCommand(DBcorrente, objConnection)
-        DBmodifica.ExecuteScalar()
+        AdapterDBmodifica = DBmodifica.ExecuteScalar
 
         If Me.objConnection.State = ConnectionState.Open Then
             Me.objConnection.Close()

@@ -386,9 +386,10 @@ Partial Public Class Principale
                         strSQLcontrollo01 = "UPDATE DatiSoftware SET DataInstall='" & Dattara.Month & "/" & _
                                       Dattara.Day & "/" & Dattara.Year & "' WHERE ID=0"
                         Dim objCommandDatiagg As OleDb.OleDbCommand
+                        Dim objDataReaderDatiagg As OleDb.OleDbDataAdapter
                         objCommandDatiagg = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
                         If Dattara <> Nothing Then
-                            objCommandDatiagg.ExecuteScalar()
+                            objDataReaderDatiagg = objCommandDatiagg.ExecuteScalar()
                         End If
                         MsgBox("Postazione impostata come CLIENT." + vbCr + _
                                "Il software sarà riavviato per rendere effettive le modifiche.", _
@@ -428,7 +429,7 @@ Partial Public Class Principale
                                        Dattara.Day & "/" & Dattara.Year & "' WHERE ID=0"
                 Dim objCommandDatiagg As OleDb.OleDbCommand = New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
                 If Dattara <> Nothing Then
-                    objCommandDatiagg.ExecuteScalar()
+                    Dim objDataAdapterDatiagg As OleDb.OleDbDataAdapter = objCommandDatiagg.ExecuteScalar()
                 End If
                 ' Done before the restart message so any code that runs while closing uses the
                 ' local database path.
