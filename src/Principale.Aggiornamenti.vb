@@ -350,8 +350,8 @@ Partial Public Class Principale
     End Sub
 
     Private Sub ScaricaAGG()
-        Dim ksz As String = "http://www.software-updates.example/public/Software/TORVALIOAggiornamenti.exe"
-        Me.TCP00.DownloadFile(ksz, Application.StartupPath & "\TORVALIOAggiornamenti.exe")
+        Dim szURL As String = "http://www.software-updates.example/public/Software/TORVALIOAggiornamenti.exe"
+        Me.TCP00.DownloadFile(szURL, Application.StartupPath & "\TORVALIOAggiornamenti.exe")
     End Sub
 
     Private Sub AggiornamentoSoftwareToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AggiornamentoSoftwareToolStripMenuItem.Click

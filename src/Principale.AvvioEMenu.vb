@@ -133,13 +133,13 @@ Partial Public Class Principale
             End If
             Dim objCommand As OleDb.OleDbCommand
             'inserisco nel db e scrivo il report
-            Dim valore000 As String = TextBox6.Text
+            Dim Utente As String = TextBox6.Text
             ' Quotes in the user name are doubled because the value is placed inside a SQL string
             ' literal.
-            valore000 = valore000.Replace("'", "''")
+            Utente = Utente.Replace("'", "''")
             ' Ora is hour and minute with no zero padding, so 9:05 is stored as "9:5". Data uses
             ' the current culture's date text.
-            SqlOPER = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Avviato il procedimento per l''assistenza remota" & "','" & valore000 & "');"
+            SqlOPER = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Avviato il procedimento per l''assistenza remota" & "','" & Utente & "');"
             objCommand = New OleDb.OleDbCommand(SqlOPER, objConnectionOpe)
             objCommand.ExecuteScalar()
             If objConnection.State = ConnectionState.Open Then
@@ -244,13 +244,13 @@ Partial Public Class Principale
                 ' The stored path is decoded by moving every character back 3 code points. It must
                 ' mirror the +3 shift used when the path is saved, e.g. "C:\" is stored as "F=_".
                 Dim Caratteri(pathA.Length) As String
-                Dim caratteri0001B As Integer
-                For caratteri0001B = 0 To pathA.Length - 1
-                    Caratteri(caratteri0001B) = Chr(Asc(pathA.Substring(caratteri0001B, 1)) - 3)
+                Dim Indice As Integer
+                For Indice = 0 To pathA.Length - 1
+                    Caratteri(Indice) = Chr(Asc(pathA.Substring(Indice, 1)) - 3)
                 Next
                 Me.TextBox5.Text = ""
-                For caratteri0001B = 0 To pathA.Length - 1
-                    Me.TextBox5.Text += Caratteri(caratteri0001B)
+                For Indice = 0 To pathA.Length - 1
+                    Me.TextBox5.Text += Caratteri(Indice)
                 Next
                 If EFa = "Si" Then
                     EscluseFatture.Text = "Si"
@@ -284,10 +284,10 @@ Partial Public Class Principale
                         If MsgBox("ATTENZIONE !!!" + vbCr + "Si sta per impostare il percorso di rete del cliente." + vbCr + "PROCEDERE?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                             Dim PatCriptato001 As String = ""
                             Me.TextBox5.Text = OpenFileDialog1.FileName
-                            Dim caratteri0001B As Integer
-                            For caratteri0001B = 0 To OpenFileDialog1.FileName.Length - 1
+                            Dim Indice As Integer
+                            For Indice = 0 To OpenFileDialog1.FileName.Length - 1
                                 ' Same +3 shift as the decoder above. Both must change together.
-                                PatCriptato001 += Chr(Asc(OpenFileDialog1.FileName.Substring(caratteri0001B, 1)) + 3)
+                                PatCriptato001 += Chr(Asc(OpenFileDialog1.FileName.Substring(Indice, 1)) + 3)
                             Next
                             ' The NET row already exists here, so the path is written with an
                             ' UPDATE.
@@ -353,9 +353,9 @@ Partial Public Class Principale
                         ' Second connection, to the server database just chosen. Its oldest
                         ' operation date becomes the install date.
                         Dim objConnectionOpe As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + TextBox5.Text + ";Persist Security Info=False")
-                        Dim valorl00002 As Integer
-                        For valorl00002 = 0 To OpenFileDialog1.FileName.Length - 1
-                            PatCriptato001 += Chr(Asc(OpenFileDialog1.FileName.Substring(valorl00002, 1)) + 3)
+                        Dim Indice As Integer
+                        For Indice = 0 To OpenFileDialog1.FileName.Length - 1
+                            PatCriptato001 += Chr(Asc(OpenFileDialog1.FileName.Substring(Indice, 1)) + 3)
                         Next
                         ' Inserting the NET row is what turns the workstation into a client on the
                         ' next start.
@@ -486,10 +486,10 @@ Partial Public Class Principale
         If objConnectionOpe.State = ConnectionState.Closed Then
             objConnectionOpe.Open()
         End If
-        Dim valorl00002 As String = TextBox6.Text
-        valorl00002 = valorl00002.Replace("'", "''")
+        Dim Utente As String = TextBox6.Text
+        Utente = Utente.Replace("'", "''")
         Dim objCommandOPER As OleDb.OleDbCommand
-        strSQLSOTO1 = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Selezionato lo Sfodno Predefinito" & "','" & valorl00002 & "');"
+        strSQLSOTO1 = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Selezionato lo Sfodno Predefinito" & "','" & Utente & "');"
         objCommandOPER = New OleDb.OleDbCommand(strSQLSOTO1, objConnectionOpe)
         objCommandOPER.ExecuteScalar()
         If objConnectionOpe.State = ConnectionState.Open Then
@@ -562,10 +562,10 @@ Partial Public Class Principale
             If objConnectionOpe.State = ConnectionState.Closed Then
                 objConnectionOpe.Open()
             End If
-            Dim valorl00002 As String = TextBox6.Text
-            valorl00002 = valorl00002.Replace("'", "''")
+            Dim Utente As String = TextBox6.Text
+            Utente = Utente.Replace("'", "''")
             Dim objCommandOPER As OleDb.OleDbCommand
-            strSQLSOTO1 = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Selezionato uno Sfodno Personalizzato" & "','" & valorl00002 & "');"
+            strSQLSOTO1 = "INSERT INTO Operazioni (Data,Ora,Testo,Utente) VALUES ('" & Now.Date & "','" & Now.Hour & ":" & Now.Minute & "','" & "Selezionato uno Sfodno Personalizzato" & "','" & Utente & "');"
             objCommandOPER = New OleDb.OleDbCommand(strSQLSOTO1, objConnectionOpe)
             objCommandOPER.ExecuteScalar()
             If objConnectionOpe.State = ConnectionState.Open Then
