@@ -1,4 +1,4 @@
-''' <summary>The start's network jobs (Principale_Shown), against the stand-ins stubs/start sets going.</summary>
+''' <summary>The start's network checks (Principale_Shown), against the stand-ins stubs/start sets going.</summary>
 <TestFixture>
 Public Class AvvioReteTest
     <SetUp>

@@ -1,4 +1,4 @@
-''' <summary>The jobs of Principale's Opzioni and Info menus, and Exit.</summary>
+''' <summary>Principale's Opzioni and Info menus, and Exit.</summary>
 <TestFixture>
 Public Class MenuTest
     Private ReadOnly Prove As String = Path.Combine(Cartella, "Prove")
