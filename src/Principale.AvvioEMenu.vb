@@ -183,7 +183,6 @@ Partial Public Class Principale
             Dim objCommandcontroll001 As New OleDb.OleDbCommand(strSQLcontrollo01, objConnection)
             Dim objDataReadercontroll001 As OleDb.OleDbDataReader = objCommandcontroll001.ExecuteReader()
             objDataReadercontroll001.Read()
-            Dim conta001 = objDataReadercontroll001.Item(0)
             objDataReadercontroll001.Close()
             If objConnection.State = ConnectionState.Open Then
                 objConnection.Close()
@@ -459,7 +458,7 @@ Partial Public Class Principale
 
         ' Counting first keeps a single 'Sfondo' row in Table19. It is updated if present and
         ' inserted only when missing.
-        Dim strSQLSOTO1 As Object = "SELECT count(*) FROM Table19 WHERE CODICE='Sfondo'"
+        Dim strSQLSOTO1 As String = "SELECT count(*) FROM Table19 WHERE CODICE='Sfondo'"
         objCommand = New OleDb.OleDbCommand(strSQLSOTO1, objConnection)
         Dim valsot As Object
         Dim objDataReader As OleDb.OleDbDataReader = objCommand.ExecuteReader()
@@ -531,7 +530,7 @@ Partial Public Class Principale
                 objConnection.Open()
             End If
             Dim objCommand As OleDb.OleDbCommand
-            Dim strSQLSOTO1 As Object = "SELECT count(*) FROM Table19 WHERE CODICE='Sfondo'"
+            Dim strSQLSOTO1 As String = "SELECT count(*) FROM Table19 WHERE CODICE='Sfondo'"
             objCommand = New OleDb.OleDbCommand(strSQLSOTO1, objConnection)
             Dim valsot As Object
             Dim objDataReader As OleDb.OleDbDataReader = objCommand.ExecuteReader()
